@@ -6,7 +6,7 @@ set -euo pipefail
 root=$(cd "$(dirname "$0")" && pwd)
 site="$root/src"
 port=${PORT:-8080}
-export PATH="$root/stubs:$PATH" MONO_IOMAP=all
+export PATH="$root/stubs:$PATH"
 
 dotnet build "$site" --nologo -v q
 [ -f "$site/App_Data/IxviNo.db" ] || sqlite3 "$site/App_Data/IxviNo.db" < "$site/App_Data/IxviNo.sql"
