@@ -2,8 +2,8 @@ Public Class Profile
     Inherits System.Web.UI.Page
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Both buttons show only when TravellerName equals the signed-in user's name.
-        If Request.Params("TravellerName") = User.Identity.Name Then
+        ' Both buttons show only to a signed-in user whose name equals TravellerName.
+        If User.Identity.IsAuthenticated AndAlso Request.Params("TravellerName") = User.Identity.Name Then
             btn_editProfile.Visible = True
             btn_changePassword.Visible = True
         Else

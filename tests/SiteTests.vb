@@ -46,6 +46,7 @@ Public Class BrowsingTests
         Assert.DoesNotContain("Old harbour", page)
         Assert.DoesNotContain("btn_editProfile", page)
         Assert.DoesNotContain("btn_changePassword", page)
+        Assert.DoesNotContain("btn_editProfile", site.Read(site.NewClient(), "Profile.aspx"))
         Assert.DoesNotContain("Martin", site.Read(site.NewClient(), "Profile.aspx?TravellerName=nobody"))
     End Sub
 
