@@ -23,33 +23,36 @@ Public Class RSS
         'Database connection using OLEDB
         Dim dbConn As New OleDbConnection(ConfigurationManager.ConnectionStrings("KOPConn").ConnectionString)
         dbConn.Open()
-        'Database command
-        Dim dbComm As OleDbCommand
-            Dim dbSQL As String
-        ' At most five items; an empty table yields a feed with no items.
-        dbSQL = "SELECT TOP 5 * from Photolist"
-        dbComm = New OleDbCommand(dbSQL, dbConn)
-        'Execute the DataReader
-        Dim dbReader As OleDbDataReader
-        dbReader = dbComm.ExecuteReader
+        Try
+            'Database command
+            Dim dbComm As OleDbCommand
+                Dim dbSQL As String
+            ' At most five items; an empty table yields a feed with no items.
+            dbSQL = "SELECT TOP 5 * from Photolist"
+            dbComm = New OleDbCommand(dbSQL, dbConn)
+            'Execute the DataReader
+            Dim dbReader As OleDbDataReader
+            dbReader = dbComm.ExecuteReader
 
-        'Temporary storage for the XML items to be added to the feed
-        Dim myItems As New List(Of SyndicationItem)
-        Dim tempItem As SyndicationItem
+            'Temporary storage for the XML items to be added to the feed
+            Dim myItems As New List(Of SyndicationItem)
+            Dim tempItem As SyndicationItem
 
-        'For each article build the XML item and add it to the feed
-        While dbReader.Read = True
-            tempItem = New SyndicationItem()
+            'For each article build the XML item and add it to the feed
+            While dbReader.Read = True
+                tempItem = New SyndicationItem()
 
-            ' Only the title is set on each item.
-            tempItem.Title = mkRssTxt(dbReader("PhotoName"))
-            myItems.Add(tempItem)
+                ' Only the title is set on each item.
+                tempItem.Title = mkRssTxt(dbReader("PhotoName"))
+                myItems.Add(tempItem)
 
-        End While
-        dbReader.Close()
-        dbConn.Close()
-        'Add the XML items to the feed
-        myFeed.Items = myItems
+            End While
+            dbReader.Close()
+            'Add the XML items to the feed
+            myFeed.Items = myItems
+        Finally
+            dbConn.Close()
+        End Try
 
         ' The writer buffers its output; Close flushes it into the response, so without it the
         ' feed is cut short.
