@@ -61,25 +61,28 @@ Public Class editProfile
         Dim cmd As New OleDbCommand(strSQL, objConn)
         cmd.CommandType = CommandType.Text
         objConn.Open()
-        ' OleDb binds parameters by position, not by name, so they must be added in placeholder
-        ' order.
-        cmd.Parameters.AddWithValue("@f1", tb_FirstName.Text)
-        cmd.Parameters.AddWithValue("@f2", tb_LastName.Text)
-        cmd.Parameters.AddWithValue("@f3", tb_Description.Text)
-        cmd.Parameters.AddWithValue("@f4", tb_DoB.Text)
-        ' @f5 is added only when the SQL contains Picture=@f5, keeping the parameter count
-        ' aligned.
-        If fup_Picture.HasFile Then
-            cmd.Parameters.AddWithValue("@f5", "Pictures/" & filename)
-        End If
-        cmd.Parameters.AddWithValue("@f6", Format(Now, "dd/MM/yyyy ") + Format(Now, "HH:mm:ss"))
-        cmd.Parameters.AddWithValue("@f7", User.Identity.Name)
-        cmd.ExecuteNonQuery()
-        cmd.Dispose()
-        objConn.Close()
-        objConn.Dispose()
+        Try
+            ' OleDb binds parameters by position, not by name, so they must be added in placeholder
+            ' order.
+            cmd.Parameters.AddWithValue("@f1", tb_FirstName.Text)
+            cmd.Parameters.AddWithValue("@f2", tb_LastName.Text)
+            cmd.Parameters.AddWithValue("@f3", tb_Description.Text)
+            cmd.Parameters.AddWithValue("@f4", tb_DoB.Text)
+            ' @f5 is added only when the SQL contains Picture=@f5, keeping the parameter count
+            ' aligned.
+            If fup_Picture.HasFile Then
+                cmd.Parameters.AddWithValue("@f5", "Pictures/" & filename)
+            End If
+            cmd.Parameters.AddWithValue("@f6", Format(Now, "dd/MM/yyyy ") + Format(Now, "HH:mm:ss"))
+            cmd.Parameters.AddWithValue("@f7", User.Identity.Name)
+            cmd.ExecuteNonQuery()
+        Finally
+            cmd.Dispose()
+            objConn.Close()
+            objConn.Dispose()
+        End Try
 
-        Response.Redirect("Profile.aspx?TravellerName=" & User.Identity.Name)
+        Response.Redirect("Profile.aspx?TravellerName=" & Server.UrlEncode(User.Identity.Name))
 
     End Sub
 
