@@ -1,4 +1,4 @@
-<%@ Page Title="Add a photo" Language="vb" MasterPageFile="~/10_26_primary.master" AutoEventWireup="false" CodeBehind="AddPhoto.aspx.vb" Inherits="IxviNo.AddPhoto" %>
+<%@ Page Title="Add a photo" Language="vb" MasterPageFile="~/Site.Master" AutoEventWireup="false" CodeBehind="AddPhoto.aspx.vb" Inherits="IxviNo.AddPhoto" %>
 <asp:Content ID="BodyContent" ContentPlaceHolderID="MainContent" runat="server">
     <h2>Add a photo</h2>
     <p>Name <asp:TextBox ID="tb_PhotoName" runat="server" /></p>

@@ -1,4 +1,4 @@
-<%@ Page Title="Change password" Language="vb" MasterPageFile="~/10_26_primary.master" %>
+<%@ Page Title="Change password" Language="vb" MasterPageFile="~/Site.Master" %>
 <asp:Content ID="BodyContent" ContentPlaceHolderID="MainContent" runat="server">
     <asp:ChangePassword ID="ChangePassword1" runat="server" ContinueDestinationPageUrl="~/Default.aspx" />
 </asp:Content>

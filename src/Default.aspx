@@ -1,4 +1,4 @@
-<%@ Page Title="Home" Language="vb" MasterPageFile="~/10_26_primary.master" AutoEventWireup="false" CodeBehind="Default.aspx.vb" Inherits="IxviNo._Default1" %>
+<%@ Page Title="Home" Language="vb" MasterPageFile="~/Site.Master" AutoEventWireup="false" CodeBehind="Default.aspx.vb" Inherits="IxviNo._Default1" %>
 <asp:Content ID="BodyContent" ContentPlaceHolderID="MainContent" runat="server">
     <asp:ToolkitScriptManager ID="ToolkitScriptManager1" runat="server" />
     <h2>Latest photos</h2>

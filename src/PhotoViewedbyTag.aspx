@@ -1,4 +1,4 @@
-<%@ Page Title="Photos by tag" Language="vb" MasterPageFile="~/10_26_primary.master" AutoEventWireup="false" CodeBehind="PhotoViewedbyTag.aspx.vb" Inherits="IxviNo.PhotoViewedbyTag" %>
+<%@ Page Title="Photos by tag" Language="vb" MasterPageFile="~/Site.Master" AutoEventWireup="false" CodeBehind="PhotoViewedbyTag.aspx.vb" Inherits="IxviNo.PhotoViewedbyTag" %>
 <asp:Content ID="BodyContent" ContentPlaceHolderID="MainContent" runat="server">
     <asp:ImageButton ID="ibtm_RSS" runat="server" ImageUrl="~/Images/rss.png" AlternateText="RSS" PostBackUrl="~/RSS.aspx" />
     <asp:Button ID="btn_AddNewPhoto" runat="server" Text="Add new photo" />

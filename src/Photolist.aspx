@@ -1,4 +1,4 @@
-<%@ Page Title="Photo list" Language="vb" MasterPageFile="~/10_26_primary.master" %>
+<%@ Page Title="Photo list" Language="vb" MasterPageFile="~/Site.Master" %>
 <asp:Content ID="BodyContent" ContentPlaceHolderID="MainContent" runat="server">
     <h2>All photos</h2>
     <asp:GridView ID="GridView1" runat="server" DataSourceID="SqlDataSource1" />

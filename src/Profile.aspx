@@ -1,4 +1,4 @@
-<%@ Page Title="Profile" Language="vb" MasterPageFile="~/10_26_primary.master" AutoEventWireup="false" CodeBehind="Profile.aspx.vb" Inherits="IxviNo.Profile" %>
+<%@ Page Title="Profile" Language="vb" MasterPageFile="~/Site.Master" AutoEventWireup="false" CodeBehind="Profile.aspx.vb" Inherits="IxviNo.Profile" %>
 <asp:Content ID="BodyContent" ContentPlaceHolderID="MainContent" runat="server">
     <asp:SqlDataSource ID="SqlDataSource1" runat="server" ConnectionString="<%$ ConnectionStrings:KOPConn %>" ProviderName="<%$ ConnectionStrings:KOPConn.ProviderName %>"
         SelectCommand="SELECT * FROM Profile WHERE TravellerName = @TravellerName">

@@ -1,4 +1,4 @@
-<%@ Page Title="Edit profile" Language="vb" MasterPageFile="~/10_26_primary.master" AutoEventWireup="false" CodeBehind="editProfile.aspx.vb" Inherits="IxviNo.editProfile" %>
+<%@ Page Title="Edit profile" Language="vb" MasterPageFile="~/Site.Master" AutoEventWireup="false" CodeBehind="editProfile.aspx.vb" Inherits="IxviNo.editProfile" %>
 <asp:Content ID="BodyContent" ContentPlaceHolderID="MainContent" runat="server">
     <asp:ToolkitScriptManager ID="ToolkitScriptManager1" runat="server" />
     <h2>Edit profile</h2>

@@ -1,4 +1,4 @@
-<%@ Page Title="All travellers" Language="vb" MasterPageFile="~/10_26_primary.master" AutoEventWireup="false" CodeBehind="showalluser.aspx.vb" Inherits="IxviNo.showalluser" %>
+<%@ Page Title="All travellers" Language="vb" MasterPageFile="~/Site.Master" AutoEventWireup="false" CodeBehind="showalluser.aspx.vb" Inherits="IxviNo.showalluser" %>
 <asp:Content ID="BodyContent" ContentPlaceHolderID="MainContent" runat="server">
     <h2>All travellers</h2>
     <asp:ListView ID="ListView1" runat="server" DataSourceID="SqlDataSource1">
